@@ -66,13 +66,14 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        ' An empty box equals Nothing here. The one empty box decides which value is worked out.
-        If TextBox_Cost.Text <> Nothing And TextBox_Sell.Text <> Nothing And TextBox_Margin.Text = Nothing Then
+        ' An empty box equals Nothing here. The one empty box decides which value is worked out;
+        ' a sell of 0 or a margin of 100 would divide by zero, so nothing is worked out then.
+        If TextBox_Cost.Text <> Nothing And TextBox_Sell.Text <> Nothing And TextBox_Margin.Text = Nothing And sell <> 0 Then
             ' Cost 60, sell 80 gives 25.
             TextBox_Margin.Text = Format(((sell - cost) / sell) * 100, "0")
             Label_Margin.Font = New Font(Label_Margin.Font, FontStyle.Bold)
             Button1.Text = "Clear"
-        ElseIf TextBox_Cost.Text <> Nothing And TextBox_Margin.Text <> Nothing And TextBox_Sell.Text = Nothing Then
+        ElseIf TextBox_Cost.Text <> Nothing And TextBox_Margin.Text <> Nothing And TextBox_Sell.Text = Nothing And marg <> 100 Then
             ' Cost 60, margin 25 gives 60 / 0.75 = 80.
             TextBox_Sell.Text = Format(cost / ((100 - marg) / 100), "0.00")
             Label_Sell.Font = New Font(Label_Sell.Font, FontStyle.Bold)
