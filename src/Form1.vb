@@ -21,7 +21,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub TextBox1_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_Cost.TextChanged
+    Private Sub TextBox_Cost_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_Cost.TextChanged
         Try
             cost = Convert.ToDouble(CDec(TextBox_Cost.Text))
         Catch ex As Exception
