@@ -23,7 +23,7 @@ Public Class Form1
 
     Private Sub TextBox_Cost_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_Cost.TextChanged
         Try
-            cost = Convert.ToDouble(CDec(TextBox_Cost.Text))
+            cost = CDec(TextBox_Cost.Text)
         Catch ex As Exception
 
         End Try
@@ -44,7 +44,7 @@ Public Class Form1
 
     Private Sub TextBox_Sell_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_Sell.TextChanged
         Try
-            sell = Convert.ToDouble(CDec(TextBox_Sell.Text))
+            sell = CDec(TextBox_Sell.Text)
         Catch ex As Exception
 
         End Try
@@ -59,7 +59,7 @@ Public Class Form1
 
     Private Sub TextBox_Margin_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_Margin.TextChanged
         Try
-            marg = Convert.ToDouble(CDec(TextBox_Margin.Text))
+            marg = CDec(TextBox_Margin.Text)
         Catch ex As Exception
 
         End Try
